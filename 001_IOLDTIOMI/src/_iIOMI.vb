@@ -179,6 +179,11 @@ Public Interface iIOMI
                 ' A separator after the first character ends one level, and Val reads the number
                 ' in front of it.
                 If InStr(str, "|") > 1 Or InStr(str, " ") > 1 Then
+                    ' A fifth level fails and leaves the root address.
+                    If levelIndex = 4 Then
+                        SetRoot()
+                        Return False
+                    End If
                     Me.NodeLevel(levelIndex) = Val(str)
                     If InStr(str, "|") > 1 Then
                         str = Mid(str, InStr(str, "|") + 1)
@@ -187,10 +192,6 @@ Public Interface iIOMI
                     End If
 
                     levelIndex = levelIndex + 1
-                    If levelIndex = 5 Then
-                        SetRoot()
-                        Return False
-                    End If
 
                     GoTo cont
                 End If
