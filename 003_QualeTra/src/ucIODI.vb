@@ -550,6 +550,50 @@ Public Class ucIODI
         End If
     End Sub
 
+    Private Sub cmdReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        SystemCommand(clsVariables.SC_RestoreFactorySettings)
+    End Sub
+
+    Private Sub cmdWhiteCalibration_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        SystemCommand(clsVariables.SC_WhiteCalibration)
+    End Sub
+
+    Private Sub UcTeachColor1_Teach()
+        SystemCommand(clsVariables.SC_TeachColor1)
+    End Sub
+
+    Private Sub UcTeachColor2_Teach()
+        SystemCommand(clsVariables.SC_TeachColor2)
+    End Sub
+
+    Private Sub UcTeachColor3_Teach()
+        SystemCommand(clsVariables.SC_TeachColor3)
+    End Sub
+
+    Private Sub UcTeachColor4_Teach()
+        SystemCommand(clsVariables.SC_TeachColor4)
+    End Sub
+
+    Private Sub UcTeachClear_Teach()
+        SystemCommand(clsVariables.SC_TeachClear)
+    End Sub
+
+    Private Sub UcTeachIR_Teach()
+        SystemCommand(clsVariables.SC_TeachIR)
+    End Sub
+
+    ''' <summary>
+    ''' Sends a system command to index 2, then reloads the teach values and options from the device.
+    ''' </summary>
+    Private Sub SystemCommand(ByVal Code As Byte)
+        Dim ba() As Byte = {Code}
+        Dim Error_code As UShort = vIODI_direct.WriteVariable(2, 0, ba)
+        If Error_code <> 0 Then
+            MsgBox("Write Error", MsgBoxStyle.Critical)
+        End If
+        ParameterChanged()
+    End Sub
+
     Private Sub cmdBEStore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBEStore.Click
         Dim ba() As Byte = {5}
         Dim Error_code As UShort = vIODI_direct.WriteVariable(2, 0, ba)
