@@ -192,7 +192,7 @@ namespace IOLDT_Uninstall
                 // Writable open of TCI returns null when TCI is absent, and CreateSubKey would
                 // then throw.
                 RegistryKey rkTop = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\\PROFIBUS International\\TCI", true);
-                rkTop.CreateSubKey(folder);
+                rkTop.CreateSubKey(folder).Close();
                 rkTop.Close();
             }
             else
@@ -205,7 +205,7 @@ namespace IOLDT_Uninstall
             if (Information.IsNothing(rk))
             {
                 RegistryKey rkTop = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\\PROFIBUS International\\TCI\\" + folder, true);
-                rkTop.CreateSubKey(id);
+                rkTop.CreateSubKey(id).Close();
                 rkTop.Close();
             }
             else
@@ -218,7 +218,7 @@ namespace IOLDT_Uninstall
             if (Information.IsNothing(rk))
             {
                 RegistryKey rkTop = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\\PROFIBUS International\\TCI\\" + folder + "\\" + id, true);
-                rkTop.CreateSubKey(GUID);
+                rkTop.CreateSubKey(GUID).Close();
                 rkTop.Close();
             }
             else
@@ -323,7 +323,8 @@ namespace IOLDT_Uninstall
             if (Information.IsNothing(rk))
             {
                 rk = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software", true);
-                rk.CreateSubKey("PROFIBUS International");
+                rk.CreateSubKey("PROFIBUS International").Close();
+                rk.Close();
             }
             else
             {
@@ -334,7 +335,8 @@ namespace IOLDT_Uninstall
             if (Information.IsNothing(rk))
             {
                 rk = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\\PROFIBUS International", true);
-                rk.CreateSubKey("TCI");
+                rk.CreateSubKey("TCI").Close();
+                rk.Close();
             }
             else
             {
@@ -345,7 +347,8 @@ namespace IOLDT_Uninstall
             if (Information.IsNothing(rk))
             {
                 rk = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\\PROFIBUS International\\TCI", true);
-                rk.CreateSubKey("Tools");
+                rk.CreateSubKey("Tools").Close();
+                rk.Close();
             }
             else
             {
@@ -356,7 +359,7 @@ namespace IOLDT_Uninstall
             if (Information.IsNothing(rk))
             {
                 rk = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\\PROFIBUS International\\TCI\\Tools", true);
-                rk.CreateSubKey(GUID);
+                rk.CreateSubKey(GUID).Close();
                 rk.Close();
                 
                 rk = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\\PROFIBUS International\\TCI\\Tools\\" + GUID, true);
@@ -394,6 +397,7 @@ namespace IOLDT_Uninstall
                     // for this GUID, apart from its exact-match checks.
                     this.DeleteDeviceEntry(GUID, eDeviceType.PN, vSubKeys);
                 }
+                rk.Close();
             }
 
             rk = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\\PROFIBUS International\\TCI\\DP-Devices", true);
@@ -405,6 +409,7 @@ namespace IOLDT_Uninstall
                 {
                     this.DeleteDeviceEntry(GUID, eDeviceType.DP, vSubKeys);
                 }
+                rk.Close();
             }
 
             rk = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\\PROFIBUS International\\TCI\\Tools", true);
@@ -437,7 +442,8 @@ namespace IOLDT_Uninstall
             if ((RetVal_is_null) | (RetVal_Delete && Subkeys.Length == 1))
             {
                 rkTop = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software", true);
-                rkTop.DeleteSubKeyTree("PROFIBUS International");
+                rkTop.DeleteSubKeyTree("PROFIBUS International", false);
+                rkTop.Close();
             }
 
             return true;

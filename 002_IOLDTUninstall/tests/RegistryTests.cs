@@ -56,6 +56,13 @@ namespace IOLDT_Uninstall.Tests
         }
 
         [Fact]
+        public void MissingTreeEndsCleanly()
+        {
+            RegistryFolder.Clear();
+            Assert.True(reg.DeleteToolEntry(Tool));
+        }
+
+        [Fact]
         public void TreeStaysWithTwoTools()
         {
             reg.CreateToolEntry(Other, "other.xml", "other.exe");
