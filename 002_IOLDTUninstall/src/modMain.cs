@@ -65,9 +65,8 @@ namespace IOLDT_Uninstall
                     {
                         My.MyProject.Computer.FileSystem.DeleteFile(PIDFile);
                     }
-                    catch (Exception ex)
+                    catch (Exception)
                     {
-                        var logError = ex;
                         ProjectData.ClearProjectError();
                     }
 
@@ -86,26 +85,26 @@ namespace IOLDT_Uninstall
 
             // Folder of the settings file. The generated files and Temp are removed relative to
             // it, while the Devices folder is taken from the application directory instead.
-            var path2 = GetPath(path);
-            var path3 = path2 + @"\Temp";
+            var settingsFolder = GetPath(path);
+            var tempFolder = settingsFolder + @"\Temp";
 
-            if (My.MyProject.Computer.FileSystem.FileExists(path2 + @"\IO-Link Device Tool - ini.xml"))
+            if (My.MyProject.Computer.FileSystem.FileExists(settingsFolder + @"\IO-Link Device Tool - ini.xml"))
             {
-                My.MyProject.Computer.FileSystem.DeleteFile(path2 + @"\IO-Link Device Tool - ini.xml");
+                My.MyProject.Computer.FileSystem.DeleteFile(settingsFolder + @"\IO-Link Device Tool - ini.xml");
             }
 
-            if (My.MyProject.Computer.FileSystem.FileExists(path2 + @"\Vendor_ID_Table.xml"))
+            if (My.MyProject.Computer.FileSystem.FileExists(settingsFolder + @"\Vendor_ID_Table.xml"))
             {
-                My.MyProject.Computer.FileSystem.DeleteFile(path2 + @"\Vendor_ID_Table.xml");
+                My.MyProject.Computer.FileSystem.DeleteFile(settingsFolder + @"\Vendor_ID_Table.xml");
             }
 
-            if (My.MyProject.Computer.FileSystem.FileExists(path2 + @"\Devices\DeviceGUICatalog.xml"))
+            if (My.MyProject.Computer.FileSystem.FileExists(settingsFolder + @"\Devices\DeviceGUICatalog.xml"))
             {
-                My.MyProject.Computer.FileSystem.DeleteFile(path2 + @"\Devices\DeviceGUICatalog.xml");
+                My.MyProject.Computer.FileSystem.DeleteFile(settingsFolder + @"\Devices\DeviceGUICatalog.xml");
             }
-            if (My.MyProject.Computer.FileSystem.DirectoryExists(path3))
+            if (My.MyProject.Computer.FileSystem.DirectoryExists(tempFolder))
             {
-                My.MyProject.Computer.FileSystem.DeleteDirectory(path3, Microsoft.VisualBasic.FileIO.DeleteDirectoryOption.DeleteAllContents);
+                My.MyProject.Computer.FileSystem.DeleteDirectory(tempFolder, Microsoft.VisualBasic.FileIO.DeleteDirectoryOption.DeleteAllContents);
             }
 
             // The Devices folder next to the executable is kept only for this one tool id. When no
@@ -125,11 +124,9 @@ namespace IOLDT_Uninstall
         /// </summary>
         private static string GetPath(string fileName)
         {
-            string RetVal = "";
-
             if ((fileName == null))
             {
-                return RetVal;
+                return "";
             }
 
             while ((string.Compare(Strings.Right(fileName, 1), @"\", false) != 0))
@@ -137,10 +134,7 @@ namespace IOLDT_Uninstall
                 fileName = Strings.Left(fileName, Strings.Len(fileName) - 1);
             }
             
-            fileName = Strings.Left(fileName, Strings.Len(fileName) - 1);
-            RetVal = fileName;
-
-            return RetVal;
+            return Strings.Left(fileName, Strings.Len(fileName) - 1);
         }
 
         /// <summary>
@@ -188,7 +182,6 @@ namespace IOLDT_Uninstall
             {   
                 objRegistry.DeleteDeviceEntry(UUID, clsRegistry.eDeviceType.DP, vPD);
             }
-            return;
         }
 
         /// <summary>
@@ -197,29 +190,25 @@ namespace IOLDT_Uninstall
         /// </summary>
         public static int CallEXE(string EXE, string Arg)
         {
-            int RetVal;
+            var objProc = new System.Diagnostics.Process();
+            objProc.StartInfo.FileName = EXE;
+            objProc.StartInfo.Arguments = Arg;
+            objProc.StartInfo.UseShellExecute = true;
+            objProc.StartInfo.CreateNoWindow = true;
+            try
+            {
+                objProc.Start();
+            }
+            catch (Exception)
+            {
+                objProc.Close();
+                ProjectData.ClearProjectError();
+                return -1;
+            }
 
-                var objProc = new System.Diagnostics.Process();
-                objProc.StartInfo.FileName = EXE;
-                objProc.StartInfo.Arguments = Arg;
-                objProc.StartInfo.UseShellExecute = true;
-                objProc.StartInfo.CreateNoWindow = true;
-                try
-                {
-                    objProc.Start();
-                }
-                catch (Exception ex)
-                {
-                    var logError = ex;
-                    objProc.Close();
-                    ProjectData.ClearProjectError();
-                    return -1;
-                }
-            
             objProc.WaitForExit();
-            int iRetVal = objProc.ExitCode;
+            int RetVal = objProc.ExitCode;
             objProc.Close();
-            RetVal = iRetVal;
 
             return RetVal;
         }
