@@ -413,8 +413,8 @@ namespace IOLDT_Uninstall
             }
 
             rk = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\\PROFIBUS International\\TCI\\Tools", true);
-            bool RetVal_Delete = false;
-            bool RetVal_is_null = false;
+            bool ToolDeleted = false;
+            bool ToolsMissing = false;
             string[] Subkeys = new string[0];
 
             if (!Information.IsNothing(rk))
@@ -425,21 +425,21 @@ namespace IOLDT_Uninstall
                     if ((string.Compare(vSubKeys, GUID, false) == 0))
                     {
                         rk.DeleteSubKey(GUID);
-                        RetVal_Delete = true;
+                        ToolDeleted = true;
                     }
                 }
                 rk.Close();
             }
             else
             {
-                RetVal_is_null = true;
+                ToolsMissing = true;
             }
 
             // The whole PROFIBUS International tree is deleted when Tools is missing, or when this
             // tool was the only entry under Tools. Example: Tools holds {GUID} only, so it is
             // deleted and the tree goes too. With 2 tools the tree stays. Other tools' data under
             // the organisation key is lost in the missing-Tools case.
-            if ((RetVal_is_null) | (RetVal_Delete && Subkeys.Length == 1))
+            if ((ToolsMissing) | (ToolDeleted && Subkeys.Length == 1))
             {
                 rkTop = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software", true);
                 rkTop.DeleteSubKeyTree("PROFIBUS International", false);
