@@ -394,15 +394,11 @@ Public Class ucIODI
         Dim ds As New iIODI.clsItemValue
         vIODI.ReadVariable(VarName, ds, FromDev)
 
-
-        Dim PD_length As Integer = 0
-
         Select Case ds.state
             Case e_VariableState.ReadOK, e_VariableState.DifferentValue, e_VariableState.AccessRestricted, e_VariableState.UserWriteRequest
                 ' Val parses only the leading numeric part and gives 0 for non-numeric text.
                 ' Converting the Double to Integer rounds to the nearest even value on a tie.
-                Dim dblResult As Double = Val(ds.value)
-                result = dblResult
+                result = Val(ds.value)
             Case e_VariableState.DefaultNone
                 Return 0
             Case e_VariableState.WriteError, e_VariableState.ReadError
