@@ -24,10 +24,7 @@ namespace IOLDT_Uninstall.Tests
         {
             using (var sw = Registry.LocalMachine.CreateSubKey("Software"))
             {
-                if (sw.OpenSubKey("PROFIBUS International") != null)
-                {
-                    sw.DeleteSubKeyTree("PROFIBUS International");
-                }
+                sw.DeleteSubKeyTree("PROFIBUS International", false);
             }
         }
     }
